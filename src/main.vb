@@ -1,0 +1,57 @@
+Partial Public Class main
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+    Private Sub Label1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.Click
+
+    End Sub
+
+    Private Sub btnFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFile.Click
+        openFile.ShowDialog()
+        inputFile.Text = openFile.FileName
+    End Sub
+
+    Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
+        Try
+
+            Dim exitCode As Integer
+
+            Dim perlScript As String
+
+            ' The script is looked up in the current directory, not the program's folder.
+            perlScript = CurDir()
+
+            perlScript = perlScript + "\wordhtm2glossaryxml.pl"
+            ' Shell waits at most 5000 ms. It returns 0 only if perl ended in time, whatever
+            ' perl's own result was; otherwise it returns the process ID while perl keeps running.
+            ' Quotes are stripped from the path so it stays one quoted argument.
+            exitCode = Shell("perl """ + perlScript + """ """ + inputFile.Text.Replace("""", "") + """", AppWinStyle.NormalFocus, True, 5000)
+            If 0 = exitCode Then
+                MsgBox("A konverzió rendben lefutott.", MsgBoxStyle.OKOnly, "Kész")
+            Else
+                MsgBox("A konverzió hosszú ideig tart. Lehet, hogy a generált fájl még nincs kész" + _
+"en.", MsgBoxStyle.OKOnly, "A program fut")
+            End If
+            inputFile.Text = ""
+        Catch fNF As System.IO.FileNotFoundException
+            ' Shell raises this when perl cannot be started.
+            MsgBox("Nem indítható el a perl interpreter, feltehetően nincs megfelelően felinsta" + _
+"llálva", MsgBoxStyle.Critical, "Kritikus hiba.")
+        Catch oops As Exception
+            MsgBox(oops.ToString, MsgBoxStyle.OKOnly, "Hiba történt")
+        End Try
+    End Sub
+
+    Private Sub main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+    End Sub
+End Class
