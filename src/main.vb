@@ -30,7 +30,7 @@ Partial Public Class main
             ' The script is looked up in the current directory, not the program's folder.
             perlScript = CurDir()
 
-            perlScript = perlScript + "\wordhtm2glossaryxml.pl"
+            perlScript = System.IO.Path.Combine(perlScript, "wordhtm2glossaryxml.pl")
             ' Shell waits at most 5000 ms. It returns 0 only if perl ended in time, whatever
             ' perl's own result was; otherwise it returns the process ID while perl keeps running.
             ' Quotes are stripped from the path so it stays one quoted argument.
