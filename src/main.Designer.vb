@@ -23,6 +23,7 @@ Partial Class main
     Friend WithEvents btnFile As System.Windows.Forms.Button
     Friend WithEvents btnStart As System.Windows.Forms.Button
     Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents btnExit As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(main))
         Me.Label1 = New System.Windows.Forms.Label
@@ -31,6 +32,7 @@ Partial Class main
         Me.btnFile = New System.Windows.Forms.Button
         Me.btnStart = New System.Windows.Forms.Button
         Me.Label2 = New System.Windows.Forms.Label
+        Me.btnExit = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'Label1
@@ -68,6 +70,13 @@ Partial Class main
         Me.btnStart.TabIndex = 3
         Me.btnStart.Text = "START"
         '
+        'btnExit
+        '
+        Me.btnExit.Location = New System.Drawing.Point(8, 169)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.TabIndex = 4
+        Me.btnExit.Text = "Kilépés"
+        '
         'Label2
         '
         Me.Label2.Location = New System.Drawing.Point(8, 72)
@@ -82,6 +91,7 @@ Partial Class main
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(482, 216)
         Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.btnExit)
         Me.Controls.Add(Me.btnStart)
         Me.Controls.Add(Me.btnFile)
         Me.Controls.Add(Me.inputFile)

@@ -61,4 +61,10 @@ Public Class MainTests
         End Try
         Assert.Equal({"Kritikus hiba."}, captions)
     End Sub
+
+    <Fact>
+    Public Sub ExitClosesTheWindow()
+        window.btnExit.PerformClick()
+        Assert.True(window.IsDisposed)
+    End Sub
 End Class
