@@ -32,4 +32,3 @@ for my $row ($tree->look_down(_tag => 'tr')) {
         "<USEDYNALINK>0</USEDYNALINK><CASESENSITIVE>0</CASESENSITIVE><FULLMATCH>0</FULLMATCH><TEACHERENTRY>1</TEACHERENTRY></ENTRY>\n";
 }
 print $out "</ENTRIES></INFO></GLOSSARY>\n";
-close $out or die "Cannot write $dir$name.xml: $!\n";
