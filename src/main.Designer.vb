@@ -46,6 +46,10 @@ Partial Class main
             " nyomja meg a START gombot. Kilépéshez, vagy ha meggondolta magát, nyomja meg a " & _
             "Kilépés gombot."
         '
+        'openFile
+        '
+        Me.openFile.RestoreDirectory = True
+        '
         'inputFile
         '
         Me.inputFile.Location = New System.Drawing.Point(8, 96)

@@ -31,10 +31,12 @@ Partial Public Class main
             perlScript = CurDir()
 
             perlScript = System.IO.Path.Combine(perlScript, "wordhtm2glossaryxml.pl")
-            ' Shell waits at most 5000 ms. It returns 0 only if perl ended in time, whatever
-            ' perl's own result was; otherwise it returns the process ID while perl keeps running.
+            ' Perl gets at most 5000 ms. exitCode is 0 if perl ended in time; otherwise the
+            ' process ID while perl keeps running. A failed perl run is reported as an error.
             ' Quotes are stripped from the path so it stays one quoted argument.
-            exitCode = Shell("perl """ + perlScript + """ """ + inputFile.Text.Replace("""", "") + """", AppWinStyle.NormalFocus, True, 5000)
+            Dim perl As Process = Process.Start("perl", """" + perlScript + """ """ + inputFile.Text.Replace("""", "") + """")
+            exitCode = If(perl.WaitForExit(5000), 0, perl.Id)
+            If 0 = exitCode AndAlso 0 <> perl.ExitCode Then Throw New Exception("A perl hibával állt le, kilépési kód: " & perl.ExitCode)
             If 0 = exitCode Then
                 MsgBox("A konverzió rendben lefutott.", MsgBoxStyle.OKOnly, "Kész")
             Else
@@ -42,8 +44,8 @@ Partial Public Class main
 "en.", MsgBoxStyle.OKOnly, "A program fut")
             End If
             inputFile.Text = ""
-        Catch fNF As System.IO.FileNotFoundException
-            ' Shell raises this when perl cannot be started.
+        Catch fNF As System.ComponentModel.Win32Exception
+            ' Process.Start raises this when perl cannot be started.
             MsgBox("Nem indítható el a perl interpreter, feltehetően nincs megfelelően felinsta" + _
 "llálva", MsgBoxStyle.Critical, "Kritikus hiba.")
         Catch oops As Exception

@@ -51,6 +51,13 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Public Sub StartReportsAFailedConversion()
+        window.inputFile.Text = IO.Path.Combine(IO.Path.GetTempPath(), "nincs-ilyen-fajl.htm")
+        window.btnStart.PerformClick()
+        Assert.Equal({"Hiba történt"}, captions)
+    End Sub
+
+    <Fact>
     Public Sub StartWithoutPerlIsCritical()
         Dim path As String = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", "")
