@@ -23,7 +23,7 @@ Partial Public Class main
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
         Try
 
-            Dim exitCode As Integer
+            Dim runningPerlId As Integer
 
             Dim perlScript As String
 
@@ -31,20 +31,20 @@ Partial Public Class main
             perlScript = CurDir()
 
             perlScript = System.IO.Path.Combine(perlScript, "wordhtm2glossaryxml.pl")
-            ' Perl gets at most 5000 ms. exitCode is 0 if perl ended in time; otherwise the
+            ' Perl gets at most 5000 ms. runningPerlId is 0 if perl ended in time; otherwise the
             ' process ID while perl keeps running. A failed perl run is reported as an error.
             ' Quotes are stripped from the path so it stays one quoted argument.
             Dim perl As Process = Process.Start("perl", """" + perlScript + """ """ + inputFile.Text.Replace("""", "") + """")
-            exitCode = If(perl.WaitForExit(5000), 0, perl.Id)
-            If 0 = exitCode AndAlso 0 <> perl.ExitCode Then Throw New Exception("A perl hibával állt le, kilépési kód: " & perl.ExitCode)
-            If 0 = exitCode Then
+            runningPerlId = If(perl.WaitForExit(5000), 0, perl.Id)
+            If 0 = runningPerlId AndAlso 0 <> perl.ExitCode Then Throw New Exception("A perl hibával állt le, kilépési kód: " & perl.ExitCode)
+            If 0 = runningPerlId Then
                 MsgBox("A konverzió rendben lefutott.", MsgBoxStyle.OKOnly, "Kész")
             Else
                 MsgBox("A konverzió hosszú ideig tart. Lehet, hogy a generált fájl még nincs kész" + _
 "en.", MsgBoxStyle.OKOnly, "A program fut")
             End If
             inputFile.Text = ""
-        Catch fNF As System.ComponentModel.Win32Exception
+        Catch perlNotStarted As System.ComponentModel.Win32Exception
             ' Process.Start raises this when perl cannot be started.
             MsgBox("Nem indítható el a perl interpreter, feltehetően nincs megfelelően felinsta" + _
 "llálva", MsgBoxStyle.Critical, "Kritikus hiba.")
